@@ -1,0 +1,114 @@
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Text
+
+Public Class frmAbout
+
+    Public Structure NamesList
+        Dim Text As String
+        Dim Height As Integer
+    End Structure
+
+    Private y, textHeight, normalHeight, titleHeight, totalHeight As Integer
+    Private titleFont As Font
+    Private titleBrush As SolidBrush
+    Private linePen As Pen
+    Private textAlign As StringFormat
+    Private _sectionsList As List(Of String)
+    Private _namesList As List(Of NamesList)
+
+    Private rect As Rectangle
+    Private oB As LinearGradientBrush
+    Private oCB As ColorBlend
+    Private oColors() As Color
+    Private oPositions() As Single
+
+    Private Sub frmAbout_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        _sectionsList.Clear()
+        _namesList.Clear()
+    End Sub
+
+    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Call Language.SetFormLanguage(My.Settings.AppLanguage, Me.Name)
+        lblName.Text = My.Application.Info.Title
+        lblVersion.Text = "version " & My.Application.Info.Version.ToString
+        ' This appends to the translated label text, so it must run after SetFormLanguage. The
+        ' build date shown is the file's last write time.
+        lblLastBuilt.Text &= " " & IO.File.GetLastWriteTime(Reflection.Assembly.GetExecutingAssembly.Location).ToShortDateString
+        lblCopyright.Text = My.Application.Info.Copyright
+
+        Dim g As Graphics = Me.CreateGraphics
+        ' A backslash in the credits resource becomes a line break and an asterisk separates
+        ' entries. Entries in square brackets are section titles.
+        Dim x() As String = My.Resources.thanksto.Replace("\", Environment.NewLine).Split("*"c)
+        Dim x2 As NamesList
+
+        For c = 0 To x.Length - 1
+            x(c) = x(c).Trim
+            If x(c).StartsWith("[") And x(c).EndsWith("]") Then
+                _sectionsList.Add(Language.Item(x(c).Trim("[]".ToCharArray).ToLower))
+            Else
+                x2.Text = x(c)
+                x2.Height = CInt(g.MeasureString(x(c), Me.Font).Height)
+                _namesList.Add(x2)
+            End If
+        Next
+
+        textHeight = CInt(g.MeasureString(My.Resources.thanksto.Replace("\", Environment.NewLine), Me.Font).Height)
+        normalHeight = CInt(g.MeasureString(" ", Me.Font).Height)
+        titleHeight = CInt(g.MeasureString(" ", titleFont).Height)
+        ' For example, with textHeight 200, normalHeight 13, titleHeight 20 and 3 sections: 200 +
+        ' 7*3 + 34*2 = 289.
+        totalHeight = textHeight + ((titleHeight - normalHeight) * _sectionsList.Count) + ((normalHeight * 2 + 8) * (_sectionsList.Count - 1))
+        g.Dispose()
+
+        ' Puts the first title below the visible area so the list scrolls in from the bottom.
+        y = 0 - picCredits.Height + normalHeight
+
+        textAlign.Alignment = StringAlignment.Center
+        oCB.Colors = oColors
+        oCB.Positions = oPositions
+        oB.InterpolationColors = oCB
+    End Sub
+
+    Private Sub lnkContact_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkContact.LinkClicked
+        Process.Start("mailto:dev@weatherapp.example?subject=" & My.Application.Info.Title)
+    End Sub
+
+    Private Sub lnkWebsite_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkWebsite.LinkClicked
+        Process.Start("http://www.weatherapp.example/")
+    End Sub
+
+    Private Sub picCredits_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picCredits.Paint
+        e.Graphics.TextRenderingHint = TextRenderingHint.ClearTypeGridFit
+
+        Dim curY As Integer = 0 - y
+
+        For a = 0 To _sectionsList.Count - 1
+            curY += (normalHeight * 2)
+            e.Graphics.DrawString(_sectionsList(a), titleFont, titleBrush, New RectangleF(0, curY, picCredits.Width, titleHeight), textAlign)
+            curY += (normalHeight + 4)
+            e.Graphics.DrawLine(linePen, 0, curY, picCredits.Width, curY)
+            curY += 4
+            ' Section a is drawn with names entry a, so each title must be followed by exactly one
+            ' names entry. Fewer names than titles makes this index throw.
+            e.Graphics.DrawString(_namesList(a).Text, Me.Font, Brushes.Black, New RectangleF(0, curY, picCredits.Width, _namesList(a).Height), textAlign)
+            curY += _namesList(a).Height
+        Next
+
+        ' The gradient is drawn last so it lies over the text.
+        e.Graphics.FillRectangle(oB, rect)
+    End Sub
+
+    Private Sub timCredits_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timCredits.Tick
+        ' At 1 pixel per 25 ms tick the list moves about 40 pixels a second, then restarts from
+        ' the bottom.
+        If y > totalHeight Then
+            y = 0 - picCredits.Height + normalHeight
+        Else
+            y += 1
+        End If
+
+        picCredits.Invalidate()
+    End Sub
+
+End Class
