@@ -16,7 +16,7 @@ Public Class clsLanguage
 
     Private ReadOnly AllowProperty() As String = {"Text", "ToolTipText"}
 
-    Default Public ReadOnly Property [Var](ByVal VarName As String) As String
+    Default Public ReadOnly Property Item(ByVal VarName As String) As String
         Get
             Try
                 Return Vars(VarName.ToLower)

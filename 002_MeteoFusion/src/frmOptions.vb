@@ -302,7 +302,7 @@ Public Class frmOptions
 
         Else
 
-            If Not Me.txtIconSet.Text.EndsWith("\") Then Me.txtIconSet.AppendText("\")
+            If Not Me.txtIconSet.Text.EndsWith("/") Then Me.txtIconSet.AppendText("/")
             My.Settings.IconsetActive = Me.chkUseIconSet.Checked
             My.Settings.IconsetPath = Me.txtIconSet.Text
 
@@ -501,13 +501,13 @@ Public Class frmOptions
         Dim MissingFiles As Integer
 
         For i As Integer = 0 To 47
-            If IO.File.Exists(Me.txtIconSet.Text & "\" & i & ".png") = False Then
-                frmMissingIcons.lstMissingIcons.Items.Add(IO.Path.GetFileName(Me.txtIconSet.Text & "\" & i & ".png"))
+            If IO.File.Exists(Me.txtIconSet.Text & "/" & i & ".png") = False Then
+                frmMissingIcons.lstMissingIcons.Items.Add(IO.Path.GetFileName(Me.txtIconSet.Text & "/" & i & ".png"))
                 MissingFiles += 1
             End If
         Next
-        If IO.File.Exists(Me.txtIconSet.Text & "\na.png") = False Then
-            frmMissingIcons.lstMissingIcons.Items.Add(IO.Path.GetFileName(Me.txtIconSet.Text & "\na.png"))
+        If IO.File.Exists(Me.txtIconSet.Text & "/na.png") = False Then
+            frmMissingIcons.lstMissingIcons.Items.Add(IO.Path.GetFileName(Me.txtIconSet.Text & "/na.png"))
             MissingFiles += 1
         End If
 
@@ -528,17 +528,17 @@ Public Class frmOptions
 
             Select Case i
                 Case 0
-                    preview_fichier = "\0.png"
+                    preview_fichier = "/0.png"
                 Case 1
-                    preview_fichier = "\10.png"
+                    preview_fichier = "/10.png"
                 Case 2
-                    preview_fichier = "\20.png"
+                    preview_fichier = "/20.png"
                 Case 3
-                    preview_fichier = "\30.png"
+                    preview_fichier = "/30.png"
                 Case 4
-                    preview_fichier = "\40.png"
+                    preview_fichier = "/40.png"
                 Case 5
-                    preview_fichier = "\na.png"
+                    preview_fichier = "/na.png"
             End Select
 
             If IO.File.Exists(Me.txtIconSet.Text & preview_fichier) Then

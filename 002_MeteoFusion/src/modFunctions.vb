@@ -6,10 +6,10 @@ Imports Meteo_Fusion.clsWeather
 Public Module modFunctions
     Public CityCode As Dictionary(Of String, String)
 
-    Public citiesDir As String = "Cities\"
-    Public languagesDir As String = "Languages\"
-    Public pluginsDir As String = "Plugins\"
-    Public skinsDir As String = "Skins\"
+    Public citiesDir As String = "Cities/"
+    Public languagesDir As String = "Languages/"
+    Public pluginsDir As String = "Plugins/"
+    Public skinsDir As String = "Skins/"
 
     Public Language As New clsLanguage
     Public _clsDraw As New clsDraw

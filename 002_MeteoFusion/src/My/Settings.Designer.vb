@@ -82,7 +82,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Icons\Kapsules\")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Icons/Kapsules/")>  _
         Public Property IconsetPath() As String
             Get
                 Return CType(Me("IconsetPath"),String)
@@ -189,7 +189,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Skins\silver4.mfs")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Skins/silver4.mfs")>  _
         Public Property desktopFile() As String
             Get
                 Return CType(Me("desktopFile"),String)
