@@ -311,8 +311,8 @@ Public Class clsWeather
         ''' day part.
         ''' </summary>
         Public Sub New(ByVal XmlData As System.Xml.XmlNode)
-            m_DayName = XmlData.Attributes.Item("t").Value
-            Dim InputString As String = XmlData.Attributes.Item("dt").Value
+            m_DayName = XmlData.Attributes.ItemOf("t").Value
+            Dim InputString As String = XmlData.Attributes.ItemOf("dt").Value
             ' dt is split at its first space. "Jan 5" gives Month "Jan" and Day " 5", keeping the
             ' leading space. A dt with no space throws, because IndexOf returns -1.
             m_Day = InputString.Substring(InputString.IndexOf(" "c))

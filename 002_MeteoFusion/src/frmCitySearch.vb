@@ -43,7 +43,7 @@ Public Class frmCitySearch
 
             For Each elem As XmlNode In doc.SelectNodes("//loc")
 
-                addElement = elem.InnerText & " = " & elem.Attributes.Item("id").InnerText
+                addElement = elem.InnerText & " = " & elem.Attributes.ItemOf("id").InnerText
 
                 ' Invoke blocks until the UI thread has added the item, so the shared addElement
                 ' field is not overwritten by the next node before it is read.

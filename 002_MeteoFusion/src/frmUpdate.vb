@@ -12,7 +12,7 @@ Public Class frmUpdate
     Private totalSizeInByte As Integer
     Private totalSizeWithUnit As String
 
-    Private baseURL As String = "http://updates.example/"
+    Private baseURL As String = My.Settings.UpdateURL
     Private downloadsFolder As String = baseURL + "downloads/"
     Private appName As String = My.Application.Info.Title.ToLower().Replace(" ", "-")
     Private appFolder As String = downloadsFolder & appName & "/"
