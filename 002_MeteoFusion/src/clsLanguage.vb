@@ -97,11 +97,31 @@ Public Class clsLanguage
         End If
     End Sub
 
+    ''' <summary>
+    ''' The open form of that name, whatever its case (Mono's OpenForms.Item matches case).
+    ''' </summary>
+    Private Function OpenForm(ByVal FormName As String) As Form
+        For Each OpenedForm As Form In My.Application.OpenForms
+            If String.Equals(OpenedForm.Name, FormName, StringComparison.OrdinalIgnoreCase) Then Return OpenedForm
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The menu item of that name, whatever its case (Mono's ToolStripItemCollection matches case).
+    ''' </summary>
+    Private Function MenuItem(ByVal Items As ToolStripItemCollection, ByVal ItemName As String) As ToolStripMenuItem
+        For Each Item As ToolStripItem In Items
+            If String.Equals(Item.Name, ItemName, StringComparison.OrdinalIgnoreCase) Then Return TryCast(Item, ToolStripMenuItem)
+        Next
+        Return Nothing
+    End Function
+
     Private Function GetCtrl(ByVal CtrlLocation() As String) As Control
         Dim ctrl As Control
         Dim i As Integer
 
-        ctrl = My.Application.OpenForms.Item(CtrlLocation(0))
+        ctrl = OpenForm(CtrlLocation(0))
 
         If Not ctrl Is Nothing Then
             For i = 1 To CtrlLocation.Length - 1
@@ -122,21 +142,21 @@ Public Class clsLanguage
         Dim mnu As ToolStripMenuItem
         Dim i As Integer
 
-        fmnu = My.Application.OpenForms.Item(MnuLocation(0))
+        fmnu = OpenForm(MnuLocation(0))
         mnu = Nothing
 
         If Not fmnu Is Nothing Then
-            If Not fmnu.MainMenuStrip Is Nothing AndAlso fmnu.MainMenuStrip.Items.ContainsKey(MnuLocation(1)) Then
-                mnu = DirectCast(fmnu.MainMenuStrip.Items.Item(MnuLocation(1)), ToolStripMenuItem)
-            ElseIf Not fmnu.ContextMenuStrip Is Nothing AndAlso fmnu.ContextMenuStrip.Items.ContainsKey(MnuLocation(1)) Then
-                mnu = DirectCast(fmnu.ContextMenuStrip.Items.Item(MnuLocation(1)), ToolStripMenuItem)
+            If Not fmnu.MainMenuStrip Is Nothing AndAlso MenuItem(fmnu.MainMenuStrip.Items, MnuLocation(1)) IsNot Nothing Then
+                mnu = MenuItem(fmnu.MainMenuStrip.Items, MnuLocation(1))
+            ElseIf Not fmnu.ContextMenuStrip Is Nothing AndAlso MenuItem(fmnu.ContextMenuStrip.Items, MnuLocation(1)) IsNot Nothing Then
+                mnu = MenuItem(fmnu.ContextMenuStrip.Items, MnuLocation(1))
             End If
         End If
 
         If Not mnu Is Nothing Then
             For i = 2 To MnuLocation.Length - 1
-                If mnu.DropDownItems.ContainsKey(MnuLocation(i)) Then
-                    mnu = DirectCast(mnu.DropDownItems.Item(MnuLocation(i)), ToolStripMenuItem)
+                If MenuItem(mnu.DropDownItems, MnuLocation(i)) IsNot Nothing Then
+                    mnu = MenuItem(mnu.DropDownItems, MnuLocation(i))
                 Else
                     mnu = Nothing
                     Exit For

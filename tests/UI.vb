@@ -1,0 +1,77 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs test bodies on one thread that owns a message loop, as the program's forms expect, in a
+''' working folder holding the program's data folders, with the stand-in's addresses in the
+''' settings.
+''' </summary>
+Friend Module UI
+    Private Owner As Control
+
+    Public ReadOnly Property Settings As Meteo_Fusion.My.MySettings
+        Get
+            Return Meteo_Fusion.My.MySettings.Default
+        End Get
+    End Property
+
+    Public ReadOnly Property Forms As Meteo_Fusion.My.MyProject.MyForms
+        Get
+            Return Meteo_Fusion.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Sub Run(ByVal Body As Action)
+        If Owner Is Nothing Then
+            Directory.SetCurrentDirectory(Path.GetDirectoryName(GetType(UI).Assembly.Location))
+            Directory.CreateDirectory("Plugins")
+            Directory.CreateDirectory("Skins")
+            Settings.Reset()
+            Settings.WeatherURLInfo = "http://localhost/weather/local/"
+            Settings.WeatherURLSearch = "http://localhost/search/search?where="
+            Settings.UpdateURL = "http://localhost/updates/"
+            Settings.WeatherCityCode = "FRXX0076"
+            Settings.WeatherUpdateAtStart = False
+            Settings.SettingsCallUpgrade = False
+            Dim Ready As New Threading.ManualResetEvent(False)
+            Dim MessageLoop As New Threading.Thread(Sub()
+                                                 Owner = New Control
+                                                 Owner.CreateControl()
+                                                 Dim Handle As IntPtr = Owner.Handle
+                                                 Ready.Set()
+                                                 Application.Run()
+                                             End Sub)
+            MessageLoop.SetApartmentState(Threading.ApartmentState.STA)
+            MessageLoop.IsBackground = True
+            MessageLoop.Start()
+            Ready.WaitOne()
+        End If
+        Dim Failure As Exception = Nothing
+        Owner.Invoke(Sub()
+                         Try
+                             Body()
+                         Catch ex As Exception
+                             Failure = ex
+                         End Try
+                     End Sub)
+        If Failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Failure).Throw()
+    End Sub
+
+    ''' <summary>
+    ''' Lets the message loop run until Done holds or ten seconds have passed.
+    ''' </summary>
+    Public Sub WaitFor(ByVal Done As Func(Of Boolean))
+        Dim Limit As DateTime = DateTime.Now.AddSeconds(10)
+        While Not Done() AndAlso DateTime.Now < Limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' The main window, started as the program starts it.
+    ''' </summary>
+    Public Function MainWindow() As Meteo_Fusion.frmMain
+        If Not Forms.frmMain.Visible Then Forms.frmMain.Show()
+        Return Forms.frmMain
+    End Function
+End Module

@@ -1,0 +1,25 @@
+#!/bin/bash
+# The README's test command: builds the program, the stand-in and the tests, starts the stand-in
+# on port 80 (serving a new empty update folder, $UPDATES) and Xvfb when no DISPLAY is set, runs
+# the tests under Mono and prints "P passed, F failed"; exits non-zero when a test fails.
+cd "$(dirname "$0")/.."
+dotnet build tests/Tests.vbproj -nologo -v q || exit 1
+dotnet build stubs/StandIn/StandIn.vbproj -nologo -v q -o stubs/StandIn/bin/run || exit 1
+mkdir -p ~/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run
+export XDG_DATA_HOME="$(mktemp -d)" UPDATES="$(mktemp -d)"
+pkill -f StandIn.exe && sleep 1
+mono stubs/StandIn/bin/run/StandIn.exe "$UPDATES" > "$UPDATES.log" 2>&1 &
+STANDIN=$!
+if [ -z "$DISPLAY" ]; then
+  export DISPLAY=:98
+  Xvfb :98 -screen 0 1024x768x24 -nolisten tcp > /dev/null 2>&1 &
+  XVFB=$!
+fi
+sleep 2
+mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Debug/net48/Tests.dll -parallel none -noappdomain | tee "$UPDATES.tests"
+kill $STANDIN $XVFB 2>/dev/null
+TOTALS=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$UPDATES.tests" | tail -1)
+read -r TOTAL ERRORS FAILED SKIPPED <<< "$(echo "$TOTALS" | grep -o '[0-9]\+' | tr '\n' ' ')"
+[ -n "$TOTAL" ] || { echo "0 passed, 1 failed"; exit 1; }
+echo "$((TOTAL - ERRORS - FAILED - SKIPPED)) passed, $((FAILED + ERRORS)) failed"
+[ "$((FAILED + ERRORS))" -eq 0 ]
