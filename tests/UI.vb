@@ -24,6 +24,7 @@ Friend Module UI
         If Owner Is Nothing Then
             Directory.SetCurrentDirectory(Path.GetDirectoryName(GetType(UI).Assembly.Location))
             Directory.CreateDirectory("Plugins")
+            File.Copy("../../../../stubs/SampleAddIn/bin/Debug/net48/SampleAddIn.dll", "Plugins/SampleAddIn.dll", True)
             Directory.CreateDirectory("Skins")
             Settings.Reset()
             Settings.WeatherURLInfo = "http://localhost/weather/local/"
@@ -65,6 +66,18 @@ Friend Module UI
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         End While
+    End Sub
+
+    ''' <summary>
+    ''' Writes a skin file in the order clsDraw.LoadConfig and frmOptions read it.
+    ''' </summary>
+    Public Sub WriteSkin(ByVal FilePath As String, ByVal ParamArray Values() As Object)
+        Using Stream As New FileStream(FilePath, FileMode.Create)
+            Dim Writer As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            For Each Value As Object In Values
+                Writer.Serialize(Stream, Value)
+            Next
+        End Using
     End Sub
 
     ''' <summary>

@@ -5,6 +5,7 @@
 cd "$(dirname "$0")/.."
 dotnet build tests/Tests.vbproj -nologo -v q || exit 1
 dotnet build stubs/StandIn/StandIn.vbproj -nologo -v q -o stubs/StandIn/bin/run || exit 1
+dotnet build stubs/SampleAddIn/SampleAddIn.vbproj -nologo -v q || exit 1
 mkdir -p ~/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run
 export XDG_DATA_HOME="$(mktemp -d)" UPDATES="$(mktemp -d)"
 pkill -f StandIn.exe && sleep 1
@@ -12,6 +13,7 @@ mono stubs/StandIn/bin/run/StandIn.exe "$UPDATES" > "$UPDATES.log" 2>&1 &
 STANDIN=$!
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:98
+  rm -f /tmp/.X98-lock /tmp/.X11-unix/X98
   Xvfb :98 -screen 0 1024x768x24 -nolisten tcp > /dev/null 2>&1 &
   XVFB=$!
 fi

@@ -343,7 +343,9 @@ Public Class clsWeather
             ' LocationID is appended directly after WeatherURLInfo, so the setting must end where
             ' the location belongs in the path. The text is decoded with the system ANSI code
             ' page, not the encoding named in the XML.
-            Dim ReponseString As String = New System.IO.StreamReader(MyWebClient.OpenRead(My.Settings.WeatherURLInfo & m_LocationID & "?cc=*&unit=" & My.Settings.WeatherUnits & "&dayf=10"), System.Text.Encoding.Default).ReadToEnd()
+            Dim ResponseReader As New System.IO.StreamReader(MyWebClient.OpenRead(My.Settings.WeatherURLInfo & m_LocationID & "?cc=*&unit=" & My.Settings.WeatherUnits & "&dayf=10"), System.Text.Encoding.Default)
+            Dim ReponseString As String = ResponseReader.ReadToEnd()
+            ResponseReader.Close()
             Dim XmlDoc As New System.Xml.XmlDocument
             XmlDoc.LoadXml(ReponseString)
             RaiseEvent OnProgress(Me, 2)

@@ -22,6 +22,36 @@ Public Class frmAbout
     Private oColors() As Color
     Private oPositions() As Single
 
+    Public Sub New()
+        InitializeComponent()
+        ' The credits' lists and drawing tools
+        _sectionsList = New List(Of String)
+        _namesList = New List(Of NamesList)
+        titleFont = New Font(Me.Font.FontFamily, 10, FontStyle.Bold)
+        titleBrush = New SolidBrush(Color.SteelBlue)
+        linePen = New Pen(Color.SteelBlue)
+        textAlign = New StringFormat
+        ' The gradient fades the scrolling credits out at the top and bottom of picCredits.
+        rect = New Rectangle(0, 0, picCredits.Width, picCredits.Height)
+        oB = New LinearGradientBrush(rect, picCredits.BackColor, picCredits.BackColor, LinearGradientMode.Vertical)
+        oCB = New ColorBlend
+        oColors = {picCredits.BackColor, Color.FromArgb(0, picCredits.BackColor), Color.FromArgb(0, picCredits.BackColor), picCredits.BackColor}
+        oPositions = {0.0F, 0.25F, 0.75F, 1.0F}
+
+        ' One tab per add-in
+        Dim Icons As New ImageList
+        For Each Plugin As Plugins.IPlugin In frmMain.PluginsList
+            If Plugin.PlugAbout Is Nothing Then Continue For
+            Dim Tab As TabPage = frmMain.PluginTab(Plugin, Plugin.PlugAbout)
+            If Plugin.PlugIcon IsNot Nothing Then
+                Icons.Images.Add(Plugin.PlugIcon)
+                Tab.ImageIndex = Icons.Images.Count - 1
+            End If
+            tabPlugins.TabPages.Add(Tab)
+        Next
+        tabPlugins.ImageList = Icons
+    End Sub
+
     Private Sub frmAbout_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _sectionsList.Clear()
         _namesList.Clear()

@@ -37,6 +37,7 @@ Public Class frmCitySearch
             stream = New StreamReader(wc.OpenRead(URLStream), System.Text.Encoding.Default)
 
             Dim xml As String = stream.ReadToEnd
+            stream.Close()
 
             Dim doc As New XmlDocument
             doc.LoadXml(xml)

@@ -12,12 +12,6 @@ Public Class frmMain
             My.Settings.SettingsCallUpgrade = False
         End If
 
-        If Not Language.LanguageExist(My.Settings.AppLanguage) Then My.Settings.AppLanguage = "English"
-        For Each lng As String In IO.Directory.GetFiles(languagesDir, "*.lng")
-            mnuLanguages.DropDownItems.Add(IO.Path.GetFileNameWithoutExtension(lng), Nothing, AddressOf mnuLanguage_Click)
-        Next
-        SetLanguage(My.Settings.AppLanguage)
-
         AddHandler clsWeather.OnError, AddressOf Weather_OnError
         AddHandler clsWeather.OnProgress, AddressOf Weather_OnProgress
         LoadPlugins()
@@ -28,7 +22,12 @@ Public Class frmMain
         niApp.Text = My.Application.Info.Title
         _clsDraw.LoadConfig()
         frmPNG.mnuShow.Checked = My.Settings.desktopActive
-        _clsDraw.Draw()
+
+        If Not Language.LanguageExist(My.Settings.AppLanguage) Then My.Settings.AppLanguage = "English"
+        For Each lng As String In IO.Directory.GetFiles(languagesDir, "*.lng")
+            mnuLanguages.DropDownItems.Add(IO.Path.GetFileNameWithoutExtension(lng), Nothing, AddressOf mnuLanguage_Click)
+        Next
+        SetLanguage(My.Settings.AppLanguage)
         DisplayIcon()
         DrawIcon()
 
@@ -232,11 +231,12 @@ Public Class frmMain
         For Each Item As ToolStripMenuItem In mnuLanguages.DropDownItems
             Item.Checked = (Item.Text = lng)
         Next
+        If Weather(0) IsNot Nothing Then ShowWeather()
+        _clsDraw.Draw()
     End Sub
 
     Private Sub mnuLanguage_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         SetLanguage(CType(sender, ToolStripMenuItem).Text)
-        If Weather(0) IsNot Nothing Then ShowWeather()
     End Sub
 
     Private Sub mnuUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUpdate.Click

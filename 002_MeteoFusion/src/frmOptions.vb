@@ -233,6 +233,11 @@ Public Class frmOptions
         Me.folderDlg.Description = Language.Item("chooseiconset")
         If IO.Directory.Exists(Me.txtIconSet.Text) Then CheckMissingFiles()
 
+        ' Un onglet par extension
+        For Each Plugin As Plugins.IPlugin In frmMain.PluginsList
+            If Plugin.PlugConfig IsNot Nothing AndAlso Not Me.tabOptions.TabPages.ContainsKey(Plugin.PlugName) Then Me.tabOptions.TabPages.Add(frmMain.PluginTab(Plugin, Plugin.PlugConfig))
+        Next
+
     End Sub
 
     ''' <summary>

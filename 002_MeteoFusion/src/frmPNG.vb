@@ -6,6 +6,7 @@ Public Class frmPNG
     Private DragStart As Point
 
     Private Sub frmPNG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Language.SetFormLanguage(My.Settings.AppLanguage, Me.Name)
         Me.Location = My.Settings.desktopLocation
         Me.Opacity = My.Settings.desktopOpacity / 255
         Me.mnuLocked.Checked = My.Settings.desktopLocked

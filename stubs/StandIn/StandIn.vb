@@ -95,6 +95,7 @@ Module StandIn
     End Sub
 
     Private Sub Reply(ByVal Context As HttpListenerContext, ByVal Status As Integer, ByVal ContentType As String, ByVal Body() As Byte)
+        Context.Response.KeepAlive = False
         Context.Response.StatusCode = Status
         Context.Response.ContentType = ContentType
         Context.Response.ContentLength64 = Body.Length
