@@ -3,10 +3,14 @@ Public Class frmMain
     Public PluginsList As New List(Of Plugins.IPlugin)
     Public Weather As New clsWeather
     Private UpdateFailed As Boolean
+    Private Started As Boolean
 
 #Region " Form "
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again when a change of ShowInTaskbar makes the window anew.
+        If Started Then Exit Sub
+        Started = True
         If My.Settings.SettingsCallUpgrade Then
             My.Settings.Upgrade()
             My.Settings.SettingsCallUpgrade = False
@@ -36,6 +40,7 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If UpdateFailed OrElse Weather(0) IsNot Nothing Then Exit Sub
         If My.Settings.AppLaunchInTray Then Me.Hide()
         If My.Settings.WeatherUpdateAtStart Then UpdateWeather()
     End Sub
@@ -231,7 +236,6 @@ Public Class frmMain
         For Each Item As ToolStripMenuItem In mnuLanguages.DropDownItems
             Item.Checked = (Item.Text = lng)
         Next
-        If Weather(0) IsNot Nothing Then ShowWeather()
         _clsDraw.Draw()
     End Sub
 
