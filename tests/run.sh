@@ -18,7 +18,7 @@ if [ -z "$DISPLAY" ]; then
   XVFB=$!
 fi
 sleep 2
-mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Debug/net48/Tests.dll -parallel none -noappdomain | tee "$UPDATES.tests"
+mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Debug/net48/Tests.dll -parallel none -noappdomain -verbose | tee "$UPDATES.tests"
 kill $STANDIN $XVFB 2>/dev/null
 TOTALS=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$UPDATES.tests" | tail -1)
 read -r TOTAL ERRORS FAILED SKIPPED <<< "$(echo "$TOTALS" | grep -o '[0-9]\+' | tr '\n' ' ')"
