@@ -27,19 +27,20 @@ Public Class AddInTests
                    Main.UpdateWeather()
                    Assert.Equal(Before + 1, Plugin.UpdateCount)
 
-                   Forms.frmOptions = Nothing
-                   Forms.frmOptions.Show()
-                   Assert.True(Forms.frmOptions.tabOptions.TabPages.ContainsKey("Sample add-in"))
-                   Forms.frmOptions.Close()
+                   Assert.True(UI.OpenOptions().tabOptions.TabPages.ContainsKey("Sample add-in"))
+                   Forms.frmOptions.Hide()
 
-                   Using About As New frmAbout
+                   Dim About As New frmAbout
+                   Try
                        About.Show()
                        Assert.True(About.tabPlugins.TabPages.ContainsKey("Sample add-in"))
                        Dim Field = Function(Name As String) GetType(frmAbout).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(About)
                        Assert.Equal(3, Field("_sectionsList").Count)
                        Assert.Equal(3, Field("_namesList").Count)
                        About.picCredits.Refresh()
-                   End Using
+                   Finally
+                       About.Close()
+                   End Try
                End Sub)
     End Sub
 

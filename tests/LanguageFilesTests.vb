@@ -22,8 +22,7 @@ Public Class LanguageFilesTests
     Public Sub ShippedFilesLeaveNoDesignerTextAndTheMenuSwitchesLanguage()
         UI.Run(Sub()
                    Dim Main As frmMain = UI.MainWindow()
-                   Forms.frmOptions = Nothing
-                   Dim Opened As Form() = {Main, Forms.frmOptions, New frmAbout, New frmCitySearch, New frmMissingIcons}
+                   Dim Opened As Form() = {Main, UI.OpenOptions(), New frmAbout, New frmCitySearch, New frmMissingIcons}
                    For Each Opening As Form In Opened
                        Opening.Show()
                    Next
@@ -36,7 +35,8 @@ Public Class LanguageFilesTests
                        Forms.frmPNG.Show()
                        Assert.Empty(Untranslated(Forms.frmPNG))
                    Next
-                   For Each Opening As Form In Opened.Skip(1).Take(4)
+                   Opened(1).Hide()
+                   For Each Opening As Form In Opened.Skip(2)
                        Opening.Close()
                    Next
                End Sub)

@@ -1,25 +1,17 @@
 Public Class OptionsTests
 
-    Private Shared Function OpenOptions() As frmOptions
-        UI.MainWindow()
-        Forms.frmOptions = Nothing
-        Forms.frmOptions.Show()
-        Return Forms.frmOptions
-    End Function
-
     <Fact>
     Public Sub WeatherTabTakesTheCityCodeFromTheListAndTheUnits()
         UI.Run(Sub()
-                   Using Options As frmOptions = OpenOptions()
-                       Options.rdiList.Checked = True
-                       Options.cboCitiesList.SelectedItem = "France.txt"
-                       Options.cboCity.SelectedItem = "Lyon"
-                       Assert.Equal("FRXX0055", Options.txtCity.Text)
-                       Options.rdiImperial.Checked = True
-                       Options.Apply()
-                       Assert.Equal("FRXX0055", Settings.WeatherCityCode)
-                       Assert.Equal("i", Settings.WeatherUnits)
-                   End Using
+                   Dim Options As frmOptions = UI.OpenOptions()
+                   Options.rdiList.Checked = True
+                   Options.cboCitiesList.SelectedItem = "France.txt"
+                   Options.cboCity.SelectedItem = "Lyon"
+                   Assert.Equal("FRXX0055", Options.txtCity.Text)
+                   Options.rdiImperial.Checked = True
+                   Options.Apply()
+                   Assert.Equal("FRXX0055", Settings.WeatherCityCode)
+                   Assert.Equal("i", Settings.WeatherUnits)
                    Settings.WeatherCityCode = "FRXX0076"
                    Settings.WeatherUnits = "m"
                End Sub)
@@ -29,7 +21,8 @@ Public Class OptionsTests
     Public Sub CitySearchListsMatchesAndSelectFillsTheCustomCity()
         UI.Run(Sub()
                    Forms.frmCitySearch = Nothing
-                   Using Options As frmOptions = OpenOptions(), Search As frmCitySearch = Forms.frmCitySearch
+                   Dim Options As frmOptions = UI.OpenOptions()
+                   Using Search As frmCitySearch = Forms.frmCitySearch
                        Search.Show()
                        Search.txtCity.Text = "mar"
                        Search.btnSearch.PerformClick()
@@ -52,16 +45,15 @@ Public Class OptionsTests
     Public Sub DesktopTabListsSkinsWithTheirHeader()
         UI.Run(Sub()
                    UI.WriteSkin("Skins/listed.mfs", "1.0", "Listed skin", "2026-12-15", "Someone,someone@example.org", "skins.example", False)
-                   Using Options As frmOptions = OpenOptions()
-                       Dim Index As Integer = Options.lstSkins.Items.Cast(Of String).ToList.IndexOf("Listed skin")
-                       Assert.True(Index > 0)
-                       Options.lstSkins.SelectedIndex = Index
-                       Assert.EndsWith(": Someone", Options.lblSkinAuthor.Text)
-                       Assert.Equal("someone@example.org", Options.picSkinEmail.Tag)
-                       Assert.Equal("http://skins.example", Options.lnkSkinWebsite.Text)
-                       Options.Apply()
-                       Assert.Equal("Skins/listed.mfs", Settings.desktopFile)
-                   End Using
+                   Dim Options As frmOptions = UI.OpenOptions()
+                   Dim Index As Integer = Options.lstSkins.Items.Cast(Of String).ToList.IndexOf("Listed skin")
+                   Assert.True(Index > 0)
+                   Options.lstSkins.SelectedIndex = Index
+                   Assert.EndsWith(": Someone", Options.lblSkinAuthor.Text)
+                   Assert.Equal("someone@example.org", Options.picSkinEmail.Tag)
+                   Assert.Equal("http://skins.example", Options.lnkSkinWebsite.Text)
+                   Options.Apply()
+                   Assert.Equal("Skins/listed.mfs", Settings.desktopFile)
                End Sub)
     End Sub
 
@@ -73,31 +65,29 @@ Public Class OptionsTests
                    For Each Name As String In Enumerable.Range(0, 46).Select(Function(i) i.ToString)
                        File.Copy("Icons/Kapsules/" & Name & ".png", Path.Combine(Folder, Name & ".png"))
                    Next
-                   Using Options As frmOptions = OpenOptions()
-                       Options.chkUseIconSet.Checked = True
-                       Options.txtIconSet.Text = Folder
-                       Assert.StartsWith("3 ", Options.lnkMissingFiles.Text)
-                       Assert.Equal({"46.png", "47.png", "na.png"}, Forms.frmMissingIcons.lstMissingIcons.Items.Cast(Of String).ToArray)
-                       Options.Apply()
-                       Assert.False(Options.chkUseIconSet.Checked)
-                       Assert.DoesNotContain("icons-", Settings.IconsetPath)
-                   End Using
+                   Dim Options As frmOptions = UI.OpenOptions()
+                   Options.chkUseIconSet.Checked = True
+                   Options.txtIconSet.Text = Folder
+                   Assert.StartsWith("3 ", Options.lnkMissingFiles.Text)
+                   Assert.Equal({"46.png", "47.png", "na.png"}, Forms.frmMissingIcons.lstMissingIcons.Items.Cast(Of String).ToArray)
+                   Options.Apply()
+                   Assert.False(Options.chkUseIconSet.Checked)
+                   Assert.DoesNotContain("icons-", Settings.IconsetPath)
                End Sub)
     End Sub
 
     <Fact>
     Public Sub GeneralTabWritesAndRemovesTheRunKey()
         UI.Run(Sub()
-                   Using Options As frmOptions = OpenOptions()
-                       Options.chkStart.Checked = True
-                       Options.Apply()
-                       Dim Run As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
-                       Assert.Equal(Chr(34) & Application.ExecutablePath & Chr(34), Run.GetValue(Application.ProductName))
-                       Options.chkStart.Checked = False
-                       Options.Apply()
-                       Run = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
-                       Assert.Null(Run.GetValue(Application.ProductName))
-                   End Using
+                   Dim Options As frmOptions = UI.OpenOptions()
+                   Options.chkStart.Checked = True
+                   Options.Apply()
+                   Dim Run As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+                   Assert.Equal(Chr(34) & Application.ExecutablePath & Chr(34), Run.GetValue(Application.ProductName))
+                   Options.chkStart.Checked = False
+                   Options.Apply()
+                   Run = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+                   Assert.Null(Run.GetValue(Application.ProductName))
                End Sub)
     End Sub
 
@@ -105,17 +95,15 @@ Public Class OptionsTests
     Public Sub OkAppliesAtOnceAndCancelKeepsTheOldSettings()
         UI.Run(Sub()
                    Dim Main As frmMain = UI.MainWindow()
-                   Dim Options As frmOptions = OpenOptions()
+                   Dim Options As frmOptions = UI.OpenOptions()
                    Options.nudUpdateInterval.Value = 5
-                   Options.DialogResult = DialogResult.Cancel
-                   Options.Close()
+                   UI.CloseOptions(DialogResult.Cancel)
                    Assert.Equal(1800000, Settings.WeatherUpdateInterval)
 
-                   Options = OpenOptions()
+                   Options = UI.OpenOptions()
                    Options.nudUpdateInterval.Value = 5
                    Options.rdiDisplayType2.Checked = True
-                   Options.DialogResult = DialogResult.OK
-                   Options.Close()
+                   UI.CloseOptions(DialogResult.OK)
                    Assert.Equal(300000, Settings.WeatherUpdateInterval)
                    Assert.Equal(300000, Main.timRefresh.Interval)
                    Assert.False(Main.ShowInTaskbar)

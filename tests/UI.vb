@@ -81,6 +81,27 @@ Friend Module UI
     End Sub
 
     ''' <summary>
+    ''' A new Options window, shown, in place of the default one. The program keeps one Options
+    ''' window, so the add-in's control is taken out of the old one before it is disposed.
+    ''' </summary>
+    Public Function OpenOptions() As frmOptions
+        MainWindow()
+        Forms.frmOptions.tabOptions.TabPages.RemoveByKey("Sample add-in")
+        Forms.frmOptions = Nothing
+        Forms.frmOptions.Show()
+        Return Forms.frmOptions
+    End Function
+
+    ''' <summary>
+    ''' Closes the Options window as its OK or Cancel button does, keeping the add-in's control.
+    ''' </summary>
+    Public Sub CloseOptions(ByVal Result As DialogResult)
+        Forms.frmOptions.tabOptions.TabPages.RemoveByKey("Sample add-in")
+        Forms.frmOptions.DialogResult = Result
+        Forms.frmOptions.Close()
+    End Sub
+
+    ''' <summary>
     ''' The main window, started as the program starts it.
     ''' </summary>
     Public Function MainWindow() As Meteo_Fusion.frmMain

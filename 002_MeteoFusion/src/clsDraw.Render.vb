@@ -67,7 +67,10 @@ Partial Public Class clsDraw
         g.DrawString(Text, TextFont, New SolidBrush(TextColor), Area, Format)
     End Sub
 
-    Private Function IconsetImage(ByVal ImageID As String, ByVal Width As Integer, ByVal Height As Integer) As Image
+    ''' <summary>
+    ''' The icon set's picture for ImageID, fitted into Width x Height.
+    ''' </summary>
+    Public Function IconsetImage(ByVal ImageID As String, ByVal Width As Integer, ByVal Height As Integer) As Image
         Return ResizeImage(Image.FromFile(My.Settings.IconsetPath & ImageID & ".png"), Width, Height)
     End Function
 

@@ -55,6 +55,8 @@ Public Class frmAbout
     Private Sub frmAbout_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _sectionsList.Clear()
         _namesList.Clear()
+        ' The add-ins' about controls must outlive this window, which is disposed once closed.
+        tabPlugins.TabPages.Clear()
     End Sub
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -4,6 +4,7 @@ Public Class frmMain
     Public Weather As New clsWeather
     Private UpdateFailed As Boolean
     Private Started As Boolean
+    Private StartShown As Boolean
 
 #Region " Form "
 
@@ -40,7 +41,8 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        If UpdateFailed OrElse Weather(0) IsNot Nothing Then Exit Sub
+        If StartShown Then Exit Sub
+        StartShown = True
         If My.Settings.AppLaunchInTray Then Me.Hide()
         If My.Settings.WeatherUpdateAtStart Then UpdateWeather()
     End Sub

@@ -14,7 +14,7 @@ Public Class usrDayControl
         lblDay.Text = Language.WeatherVar(Day.WeatherType)
         lblMaxDay.Text = Day.MaxTemperature
         lblMinDay.Text = Day.MinTemperature
-        If My.Settings.IconsetActive Then picDay.Image = _clsDraw.ResizeImage(Image.FromFile(My.Settings.IconsetPath & Day.ImageID & ".png"), 32, 32)
+        If My.Settings.IconsetActive Then picDay.Image = _clsDraw.IconsetImage(Day.ImageID, 32, 32)
     End Sub
 
     ''' <summary>

@@ -18,7 +18,7 @@ Public Class usrPopupControl
         lblWind.Text = Language.Item("wind") & " : " & Part.WindSpeed & " " & frmMain.Weather.us & " " & Part.WindDirection
         lblPrecipitation.Text = Language.Item("precipitation") & " : " & Part.PrecipitationProbability
         lblMoisture.Text = Language.Item("moisture") & " : " & Part.MoistureProbability
-        If My.Settings.IconsetActive Then pic.Image = _clsDraw.ResizeImage(Image.FromFile(My.Settings.IconsetPath & Part.ImageID & ".png"), 32, 32)
+        If My.Settings.IconsetActive Then pic.Image = _clsDraw.IconsetImage(Part.ImageID, 32, 32)
     End Sub
 
 End Class
