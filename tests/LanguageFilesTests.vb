@@ -22,6 +22,7 @@ Public Class LanguageFilesTests
     Public Sub ShippedFilesLeaveNoDesignerTextAndTheMenuSwitchesLanguage()
         UI.Run(Sub()
                    Dim Main As frmMain = UI.MainWindow()
+                   Main.UpdateWeather()
                    Dim Opened As Form() = {Main, UI.OpenOptions(), New frmAbout, New frmCitySearch, New frmMissingIcons}
                    For Each Opening As Form In Opened
                        Opening.Show()
@@ -32,6 +33,8 @@ Public Class LanguageFilesTests
                        For Each Opening As Form In Opened
                            Assert.Empty(Untranslated(Opening))
                        Next
+                       Assert.Equal(If(Name = "French", "&Fichier", "&File"), Main.mnuFile.Text)
+                       Assert.Equal(If(Name = "French", "Nuageux", "Cloudy"), Main.lblWeatherType.Text)
                        Forms.frmPNG.Show()
                        Assert.Empty(Untranslated(Forms.frmPNG))
                    Next

@@ -238,6 +238,7 @@ Public Class frmMain
         For Each Item As ToolStripMenuItem In mnuLanguages.DropDownItems
             Item.Checked = (Item.Text = lng)
         Next
+        If Weather(0) IsNot Nothing Then ShowWeather()
         _clsDraw.Draw()
     End Sub
 
