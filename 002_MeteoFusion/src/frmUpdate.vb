@@ -32,6 +32,7 @@ Public Class frmUpdate
 
                 appNewVersion = New Version(versiontxtReader.ReadLine())
                 setupFile = versiontxtReader.ReadLine()
+                versiontxtReader.Close()
 
                 If _pluginsList.Count > 0 Then
                     Dim pV As Plugins.IPlugin
@@ -41,6 +42,7 @@ Public Class frmUpdate
                             versiontxtReader = New StreamReader(updateWebClient.OpenRead(pV.PlugURL), System.Text.Encoding.Default)
                             Dim pNewVersion As New Version(versiontxtReader.ReadLine)
                             Dim pSetupFile As String = versiontxtReader.ReadLine
+                            versiontxtReader.Close()
                             If pNewVersion > pV.PlugVersion Then
                                 Dim item As New ListViewItem({pV.PlugName, pV.PlugVersion.ToString, pNewVersion.ToString, pSetupFile})
                                 item.ImageIndex = i
