@@ -76,6 +76,32 @@ Public Class DesktopTests
     End Sub
 
     <Fact>
+    Public Sub DesktopMenuDoesWhatTheMainWindowsItemsDo()
+        UI.Run(Sub()
+                   Dim Main As frmMain = UI.MainWindow()
+                   Dim Plugin As Object = Assert.Single(Main.PluginsList)
+                   Dim Before As Integer = Plugin.UpdateCount
+                   Forms.frmPNG.mnuUpdate.PerformClick()
+                   Assert.Equal(Before + 1, Plugin.UpdateCount)
+
+                   Dim Shown As New List(Of String)
+                   Forms.frmOptions.Hide()
+                   UI.Answer(AddressOf Forms.frmPNG.mnuOptions.PerformClick, Sub(Dialog)
+                                                                                  Shown.Add(Dialog.Name)
+                                                                                  UI.CloseOptions(DialogResult.Cancel)
+                                                                              End Sub)
+                   For Each Time As Integer In {1, 2}
+                       UI.Answer(AddressOf Forms.frmPNG.mnuAbout.PerformClick, Sub(Dialog)
+                                                                                    Shown.Add(Dialog.Name & " " & CType(Dialog, frmAbout).tabPlugins.TabPages.ContainsKey("Sample add-in"))
+                                                                                    CType(Dialog, frmAbout).btnOK.PerformClick()
+                                                                                End Sub)
+                   Next
+                   Assert.Equal({"frmOptions", "frmAbout True", "frmAbout True"}, Shown)
+                   Assert.False(Forms.frmAbout.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ResizeImageKeepsTheRatioInsideTheBox()
         Dim Draw As New clsDraw
         Dim Square As New Bitmap(100, 100), Wide As New Bitmap(200, 100), Tall As New Bitmap(100, 200)

@@ -29,4 +29,18 @@ Public Class LanguageTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub OpeningAWindowLeavesTheOtherWindowsTexts()
+        UI.Run(Sub()
+                   Dim Main As frmMain = UI.MainWindow()
+                   Main.UpdateWeather()
+                   Dim Days As String = Main.day1.lnkDay.Text
+                   Assert.StartsWith(Language.WeatherVar(Main.Weather(0).DayName), Days)
+                   Forms.frmOptions.Hide()
+                   UI.Answer(AddressOf Main.mnuOptions.PerformClick, Sub(Dialog) UI.CloseOptions(DialogResult.Cancel))
+                   UI.Answer(AddressOf Main.mnuAbout.PerformClick, Sub(Dialog) Dialog.Close())
+                   Assert.Equal(Days, Main.day1.lnkDay.Text)
+               End Sub)
+    End Sub
+
 End Class

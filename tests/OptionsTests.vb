@@ -69,7 +69,16 @@ Public Class OptionsTests
                    Options.chkUseIconSet.Checked = True
                    Options.txtIconSet.Text = Folder
                    Assert.StartsWith("3 ", Options.lnkMissingFiles.Text)
+                   Assert.DoesNotContain(" _", Options.lnkMissingFiles.Text)
                    Assert.Equal({"46.png", "47.png", "na.png"}, Forms.frmMissingIcons.lstMissingIcons.Items.Cast(Of String).ToArray)
+                   Dim Title As String = Nothing
+                   UI.Answer(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Options.lnkMissingFiles, {New LinkLabelLinkClickedEventArgs(Options.lnkMissingFiles.Links(0))}),
+                             Sub(Dialog)
+                                 Title = Dialog.Text
+                                 Dialog.Close()
+                             End Sub)
+                   Assert.Equal("3 " & Language.Item("missingfiles"), Title)
+                   Assert.DoesNotContain(" _", Title)
                    Options.Apply()
                    Assert.False(Options.chkUseIconSet.Checked)
                    Assert.DoesNotContain("icons-", Settings.IconsetPath)

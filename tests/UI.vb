@@ -102,6 +102,23 @@ Friend Module UI
     End Sub
 
     ''' <summary>
+    ''' Runs Open, which shows a dialog as the program does, and hands that dialog to Close once it
+    ''' shows; returns when the dialog has closed.
+    ''' </summary>
+    Public Sub Answer(ByVal Open As Action, ByVal Close As Action(Of Form))
+        Dim Closer As New Timer With {.Interval = 100}
+        AddHandler Closer.Tick, Sub()
+                                    Dim Dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                                    If Dialog Is Nothing Then Exit Sub
+                                    Closer.Stop()
+                                    Close(Dialog)
+                                End Sub
+        Closer.Start()
+        Open()
+        Closer.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' The main window, started as the program starts it.
     ''' </summary>
     Public Function MainWindow() As Meteo_Fusion.frmMain

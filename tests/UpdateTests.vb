@@ -36,6 +36,9 @@ Public Class UpdateTests
                        Assert.StartsWith(Language.Item("newversion"), Update.lblVersion.Text)
                        Assert.True(Update.btnUpdateMF.Visible)
                        Assert.Equal("9.0.0.0", Assert.Single(Update.lstPlugins.Items.Cast(Of ListViewItem)).SubItems(2).Text)
+                       Assert.True(Update.grpPlugins.Visible)
+                       Assert.True(Update.ClientRectangle.Contains(Update.grpPlugins.Bounds))
+                       Assert.True(Update.grpPlugins.Top >= Update.grpMeteoFusion.Bottom)
 
                        Dim Target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".exe")
                        Update.saveDlg.FileName = Target

@@ -32,6 +32,9 @@ Public Class WeatherTests
                    Assert.EndsWith(": 65%", Popup.lblDayPrecipitationProbability.Text)
                    Assert.EndsWith(": 84%", Popup.lblNightMoistureProbability.Text)
                    Assert.Contains("km/h SW", Popup.lblNightWind.Text)
+                   CType(Popup.Parent, ToolStripDropDown).Close()
+                   UI.WaitFor(Function() Popup.IsDisposed)
+                   Assert.True(Popup.IsDisposed)
                End Sub)
     End Sub
 

@@ -1,16 +1,23 @@
 #!/bin/bash
 # The README's test command: builds the program, the stand-in and the tests, starts the stand-in
-# on port 80 (serving a new empty update folder, $UPDATES) and Xvfb when no DISPLAY is set, runs
-# the tests under Mono and prints "P passed, F failed"; exits non-zero when a test fails.
+# on port 80 (serving a new empty update folder, $UPDATES) unless one already answers there (then
+# the tests lay out their update files in the folder it serves, $UPDATES, by default stubs/updates
+# as stubs/start.sh), and Xvfb when no DISPLAY is set, runs the tests under Mono and prints
+# "P passed, F failed"; exits non-zero when a test fails. It stops only what it started.
 cd "$(dirname "$0")/.."
 dotnet build tests/Tests.vbproj -nologo -v q || exit 1
 dotnet build stubs/StandIn/StandIn.vbproj -nologo -v q -o stubs/StandIn/bin/run || exit 1
 dotnet build stubs/SampleAddIn/SampleAddIn.vbproj -nologo -v q || exit 1
 mkdir -p ~/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run
-export XDG_DATA_HOME="$(mktemp -d)" UPDATES="$(mktemp -d)"
-pkill -f StandIn.exe && sleep 1
-mono stubs/StandIn/bin/run/StandIn.exe "$UPDATES" > "$UPDATES.log" 2>&1 &
-STANDIN=$!
+export XDG_DATA_HOME="$(mktemp -d)"
+RESULTS="$(mktemp)"
+if (exec 3<>/dev/tcp/127.0.0.1/80) 2>/dev/null; then
+  export UPDATES="${UPDATES:-$PWD/stubs/updates}"
+else
+  export UPDATES="${UPDATES:-$(mktemp -d)}"
+  mono stubs/StandIn/bin/run/StandIn.exe "$UPDATES" > "$RESULTS.standin" 2>&1 &
+  STANDIN=$!
+fi
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:98
   rm -f /tmp/.X98-lock /tmp/.X11-unix/X98
@@ -18,9 +25,9 @@ if [ -z "$DISPLAY" ]; then
   XVFB=$!
 fi
 sleep 2
-mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Debug/net48/Tests.dll -parallel none -noappdomain -verbose | tee "$UPDATES.tests"
+mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Debug/net48/Tests.dll -parallel none -noappdomain -verbose | tee "$RESULTS"
 kill $STANDIN $XVFB 2>/dev/null
-TOTALS=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$UPDATES.tests" | tail -1)
+TOTALS=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$RESULTS" | tail -1)
 read -r TOTAL ERRORS FAILED SKIPPED <<< "$(echo "$TOTALS" | grep -o '[0-9]\+' | tr '\n' ' ')"
 [ -n "$TOTAL" ] || { echo "0 passed, 1 failed"; exit 1; }
 echo "$((TOTAL - ERRORS - FAILED - SKIPPED)) passed, $((FAILED + ERRORS)) failed"

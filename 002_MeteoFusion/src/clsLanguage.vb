@@ -75,6 +75,10 @@ Public Class clsLanguage
                     Value = Value.Replace("App.Name", My.Application.Info.Title)
                     Value = Value.Replace("App.Version", My.Application.Info.Version.ToString)
 
+                    ' A form's Load names the form: only its own menus and controls are set then.
+                    If Not String.IsNullOrEmpty(OnlyForm) AndAlso (Section = MenuSectionName OrElse Section = CtrlSectionName) _
+                        AndAlso Not String.Equals(CtrlPropertyLocation(0), OnlyForm, StringComparison.OrdinalIgnoreCase) Then Continue While
+
                     Select Case Section
                         Case MenuSectionName
                             mnu = GetMnu(CtrlPropertyLocation)

@@ -37,19 +37,6 @@ Public Class frmAbout
         oCB = New ColorBlend
         oColors = {picCredits.BackColor, Color.FromArgb(0, picCredits.BackColor), Color.FromArgb(0, picCredits.BackColor), picCredits.BackColor}
         oPositions = {0.0F, 0.25F, 0.75F, 1.0F}
-
-        ' One tab per add-in
-        Dim Icons As New ImageList
-        For Each Plugin As Plugins.IPlugin In frmMain.PluginsList
-            If Plugin.PlugAbout Is Nothing Then Continue For
-            Dim Tab As TabPage = frmMain.PluginTab(Plugin, Plugin.PlugAbout)
-            If Plugin.PlugIcon IsNot Nothing Then
-                Icons.Images.Add(Plugin.PlugIcon)
-                Tab.ImageIndex = Icons.Images.Count - 1
-            End If
-            tabPlugins.TabPages.Add(Tab)
-        Next
-        tabPlugins.ImageList = Icons
     End Sub
 
     Private Sub frmAbout_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -100,6 +87,19 @@ Public Class frmAbout
         oCB.Colors = oColors
         oCB.Positions = oPositions
         oB.InterpolationColors = oCB
+
+        ' One tab per add-in, each time About opens: FormClosing takes them out again.
+        Dim Icons As New ImageList
+        For Each Plugin As Plugins.IPlugin In frmMain.PluginsList
+            If Plugin.PlugAbout Is Nothing Then Continue For
+            Dim Tab As TabPage = frmMain.PluginTab(Plugin, Plugin.PlugAbout)
+            If Plugin.PlugIcon IsNot Nothing Then
+                Icons.Images.Add(Plugin.PlugIcon)
+                Tab.ImageIndex = Icons.Images.Count - 1
+            End If
+            tabPlugins.TabPages.Add(Tab)
+        Next
+        tabPlugins.ImageList = Icons
     End Sub
 
     Private Sub lnkContact_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkContact.LinkClicked

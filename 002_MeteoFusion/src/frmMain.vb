@@ -255,8 +255,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
-        frmAbout.Show()
-        frmAbout.Activate()
+        frmAbout.ShowDialog()
     End Sub
 
     Private Sub mnuCheckUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCheckUpdate.Click

@@ -42,6 +42,7 @@ Public Class frmPNG
     ''' These items do what the main window's items of the same name do.
     ''' </summary>
     Private Sub mnu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUpdate.Click, mnuOptions.Click, mnuCheckUpdate.Click, mnuAbout.Click, mnuExit.Click
-        CType(frmMain.mnuMain.Items.Find(CType(sender, ToolStripItem).Name, True)(0), ToolStripMenuItem).PerformClick()
+        Dim ItemName As String = CType(sender, ToolStripItem).Name
+        Call If(frmMain.mnuFile.DropDownItems(ItemName), frmMain.mnuHelp.DropDownItems(ItemName)).PerformClick()
     End Sub
 End Class

@@ -89,6 +89,8 @@ Public Class frmUpdate
                 grpPlugins.Visible = True
                 btnUpdatePlugins.Enabled = True
                 Me.Height = Me.Height + 168
+                ' Between grpMeteoFusion and btnClose: Mono does not move a hidden control by its anchor when the form shrinks.
+                grpPlugins.Top = grpMeteoFusion.Bottom + (btnClose.Top - grpMeteoFusion.Bottom - grpPlugins.Height) \ 2
             End If
         End If
     End Sub

@@ -25,6 +25,8 @@ Public Class usrDayControl
         Popup.ShowDay(m_Day)
         Dim DropDown As New ToolStripDropDown
         DropDown.Items.Add(New ToolStripControlHost(Popup))
+        ' Disposed on the UI thread once closed, with its popup: left to the finalizer, Mono ends the program.
+        AddHandler DropDown.Closed, Sub() BeginInvoke(New MethodInvoker(AddressOf DropDown.Dispose))
         DropDown.Show(lnkDay, New Point(0, lnkDay.Height))
         Return Popup
     End Function
