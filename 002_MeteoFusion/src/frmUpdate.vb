@@ -198,7 +198,8 @@ Public Class frmUpdate
         Dim pluginsUpdated As Boolean = True
         For Each file As String In pluginsToUpdate
             Try
-                My.Computer.Network.DownloadFile(file, pluginsDir & Path.GetFileName(file), "", "", True, 10000, True)
+                ' No progress dialog: Mono's (Microsoft.VisualBasic) fails to build it, once the old file is deleted.
+                My.Computer.Network.DownloadFile(file, pluginsDir & Path.GetFileName(file), "", "", False, 10000, True)
                 lstPlugins.Items(i).BackColor = SystemColors.ActiveCaption
                 lstPlugins.Items(i).ForeColor = SystemColors.ActiveCaptionText
             Catch ex As Exception
