@@ -42,7 +42,7 @@ Public Class frmAbout
     Private Sub frmAbout_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         _sectionsList.Clear()
         _namesList.Clear()
-        ' The add-ins' about controls must outlive this window, which is disposed once closed.
+        ' Load adds the add-ins' about controls again; they must outlive this window once it is disposed.
         tabPlugins.TabPages.Clear()
     End Sub
 

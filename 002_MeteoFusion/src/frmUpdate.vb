@@ -198,7 +198,7 @@ Public Class frmUpdate
         Dim pluginsUpdated As Boolean = True
         For Each file As String In pluginsToUpdate
             Try
-                ' No progress dialog: Mono's (Microsoft.VisualBasic) fails to build it, once the old file is deleted.
+                ' No progress dialog: Mono's Microsoft.VisualBasic fails to make it, after deleting the old file.
                 My.Computer.Network.DownloadFile(file, pluginsDir & Path.GetFileName(file), "", "", False, 10000, True)
                 lstPlugins.Items(i).BackColor = SystemColors.ActiveCaption
                 lstPlugins.Items(i).ForeColor = SystemColors.ActiveCaptionText
