@@ -50,15 +50,21 @@ Public Class DesktopTests
     End Sub
 
     <Fact>
-    Public Sub SkinThatBreaksOffEarlyKeepsWhatItRead()
+    Public Sub SkinThatBreaksOffEarlyOrHoldsOtherTypesGivesTheDefaultLayout()
         UI.Run(Sub()
                    UI.MainWindow()
                    UI.WriteSkin("Skins/short.mfs", "1.0", "Short", "", "", "", False, True, CType(New Point(7, 9), Point?))
                    Settings.desktopFile = "Skins/short.mfs"
                    _clsDraw.LoadConfig()
-                   Assert.Equal(New Point(7, 9), _clsDraw.WeatherIconPosition)
+                   Assert.Equal(New Point(8, 8), _clsDraw.WeatherIconPosition)
                    _clsDraw.Draw()
                    Assert.True(Forms.frmPNG.Visible)
+
+                   UI.WriteSkin("Skins/other.mfs", New Version(1, 0), "Other", "", "", "", False, True, CType(New Point(7, 9), Point?), CType(New Size(32, 32), Size?),
+                                False, False, False, False, False, False)
+                   Settings.desktopFile = "Skins/other.mfs"
+                   _clsDraw.LoadConfig()
+                   Assert.Equal(New Point(8, 8), _clsDraw.WeatherIconPosition)
                End Sub)
     End Sub
 

@@ -11,6 +11,17 @@ Public Class FunctionsTests
     Public Sub TruncURLKeepsTheHostPart()
         Assert.Equal("localhost", modFunctions.TruncURL("http://localhost/weather/local/"))
         Assert.Equal("host:8080", modFunctions.TruncURL("http://host:8080/search/search?where="))
+        Assert.Equal("localhost", modFunctions.TruncURL("http://localhost"))
+    End Sub
+
+    <Fact>
+    Public Sub PingSaysWhetherTheHostAnswers()
+        Assert.True(modFunctions._Ping("localhost"))
+        ' An address no host of this network answers; on a network with no route to it, Ping throws
+        ' and _Ping shows a message box, so the call runs apart and is given ten seconds.
+        Dim Silent = Threading.Tasks.Task.Run(Function() modFunctions._Ping("10.255.255.1"))
+        Assert.True(Silent.Wait(10000))
+        Assert.False(Silent.Result)
     End Sub
 
 End Class

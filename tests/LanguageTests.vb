@@ -4,7 +4,7 @@ Public Class LanguageTests
     Public Sub SetsMenusControlsVariablesAndWeatherTexts()
         UI.Run(Sub()
                    File.WriteAllLines("Languages/Test.lng", {"[menus]", "frmTest.mnuTop.mnuSub=Sub text // a comment", "[controls]", "frmTest.grpOuter.lblInner=Inner\nline",
-                                                             "[variables]", "Greeting=Hello", "[weather]", "Sunny=Ensoleillé"})
+                                                             "[variables]", "A line with no equals sign", "Greeting=Hello", "[weather]", "Sunny=Ensoleillé"})
                    Using Test As New Form With {.Name = "frmTest"}
                        Dim Menu As New MenuStrip, Top As New ToolStripMenuItem With {.Name = "mnuTop"}, SubItem As New ToolStripMenuItem With {.Name = "mnuSub"}
                        Top.DropDownItems.Add(SubItem)

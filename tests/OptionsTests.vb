@@ -54,6 +54,14 @@ Public Class OptionsTests
                    Assert.Equal("http://skins.example", Options.lnkSkinWebsite.Text)
                    Options.Apply()
                    Assert.Equal("Skins/listed.mfs", Settings.desktopFile)
+
+                   ' A skin holds strings, flags, numbers, pictures, places, sizes, colours and fonts only.
+                   UI.WriteSkin("Skins/unlisted.mfs", New Version(1, 0), "Unlisted skin", "2026-12-15", "", "", False)
+                   UI.WriteSkin("Skins/dated.mfs", "1.0", "Dated skin", New Version(2026, 12), "", "", False)
+                   Options = UI.OpenOptions()
+                   Assert.DoesNotContain("Unlisted skin", Options.lstSkins.Items.Cast(Of String))
+                   Options.lstSkins.SelectedIndex = Options.lstSkins.Items.Cast(Of String).ToList.IndexOf("Dated skin")
+                   Assert.DoesNotContain("2026.12", Options.lblSkinDate.Text)
                End Sub)
     End Sub
 

@@ -248,6 +248,7 @@ Partial Public Class clsDraw
             Try
                 DesktopStream = New FileStream(My.Settings.desktopFile, FileMode.Open)
                 DesktopReader = New BinaryFormatter
+                DesktopReader.Binder = New SkinBinder
 
                 DesktopReader.Deserialize(DesktopStream).ToString()
                 DesktopReader.Deserialize(DesktopStream).ToString()
@@ -338,6 +339,7 @@ Partial Public Class clsDraw
                 DesktopStream.Close()
             Catch
                 If DesktopStream IsNot Nothing Then DesktopStream.Close()
+                LoadDefaultValues()
             End Try
         Else
             LoadDefaultValues()
@@ -390,5 +392,21 @@ Partial Public Class clsDraw
                 Return Nothing
         End Select
     End Function
+
+    ''' <summary>
+    ''' Lets a skin file's BinaryFormatter make only the types a skin holds: any other type stops the read.
+    ''' </summary>
+    Public Class SkinBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Private Shared ReadOnly SkinTypes() As Type = {GetType(String), GetType(Boolean), GetType(Byte), GetType(Integer), GetType(Single), GetType(Byte()),
+                                                      GetType(Bitmap), GetType(Point), GetType(Size), GetType(Color), GetType(Font), GetType(FontStyle), GetType(GraphicsUnit)}
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            For Each SkinType As Type In SkinTypes
+                If SkinType.FullName = typeName Then Return SkinType
+            Next
+            Throw New System.Runtime.Serialization.SerializationException(typeName)
+        End Function
+    End Class
 #End Region
 End Class

@@ -52,52 +52,52 @@ Public Class clsLanguage
 
     Private Sub SetLanguage(ByVal lng As String, Optional ByVal OnlyForm As String = Nothing)
         If LanguageExist(lng) Then
-            Dim inStream As New StreamReader(languagesDir & lng & LanguageFileExt)
-            Dim Section As String = String.Empty
-            Dim Line As String
-            Dim CtrlPropertyLocation() As String, Value As String
-            Dim ComentPos As Integer
-            Dim mnu As ToolStripMenuItem
-            Dim ctrl As Control
+            Using inStream As New StreamReader(languagesDir & lng & LanguageFileExt)
+                Dim Section As String = String.Empty
+                Dim Line As String
+                Dim CtrlPropertyLocation() As String, Value As String
+                Dim ComentPos As Integer
+                Dim mnu As ToolStripMenuItem
+                Dim ctrl As Control
 
-            While Not inStream.EndOfStream
-                Line = inStream.ReadLine
+                While Not inStream.EndOfStream
+                    Line = inStream.ReadLine
 
-                ComentPos = Line.IndexOf("//")
-                If ComentPos > -1 Then Line = Line.Remove(ComentPos).Trim
+                    ComentPos = Line.IndexOf("//")
+                    If ComentPos > -1 Then Line = Line.Remove(ComentPos).Trim
 
-                If Line.StartsWith("[") AndAlso Line.EndsWith("]") Then
-                    Section = Line.Trim("["c, "]"c).ToLower
-                ElseIf Not String.IsNullOrEmpty(Line) Then
-                    CtrlPropertyLocation = Line.Substring(0, Line.IndexOf("="c)).ToLower.Trim.Split("."c)
-                    Value = Line.Substring(Line.IndexOf("="c) + 1)
-                    Value = Value.Replace("\n", Environment.NewLine)
-                    Value = Value.Replace("App.Name", My.Application.Info.Title)
-                    Value = Value.Replace("App.Version", My.Application.Info.Version.ToString)
+                    If Line.StartsWith("[") AndAlso Line.EndsWith("]") Then
+                        Section = Line.Trim("["c, "]"c).ToLower
+                    ElseIf Not String.IsNullOrEmpty(Line) AndAlso Line.IndexOf("="c) > -1 Then
+                        CtrlPropertyLocation = Line.Substring(0, Line.IndexOf("="c)).ToLower.Trim.Split("."c)
+                        Value = Line.Substring(Line.IndexOf("="c) + 1)
+                        Value = Value.Replace("\n", Environment.NewLine)
+                        Value = Value.Replace("App.Name", My.Application.Info.Title)
+                        Value = Value.Replace("App.Version", My.Application.Info.Version.ToString)
 
-                    ' A form's Load names the form: only its own menus and controls are set then.
-                    If Not String.IsNullOrEmpty(OnlyForm) AndAlso (Section = MenuSectionName OrElse Section = CtrlSectionName) _
-                        AndAlso Not String.Equals(CtrlPropertyLocation(0), OnlyForm, StringComparison.OrdinalIgnoreCase) Then Continue While
+                        ' A form's Load names the form: only its own menus and controls are set then.
+                        If Not String.IsNullOrEmpty(OnlyForm) AndAlso (Section = MenuSectionName OrElse Section = CtrlSectionName) _
+                            AndAlso Not String.Equals(CtrlPropertyLocation(0), OnlyForm, StringComparison.OrdinalIgnoreCase) Then Continue While
 
-                    Select Case Section
-                        Case MenuSectionName
-                            mnu = GetMnu(CtrlPropertyLocation)
-                            If Not mnu Is Nothing Then
-                                mnu.Text = Value
-                            End If
-                        Case CtrlSectionName
-                            ctrl = GetCtrl(CtrlPropertyLocation)
-                            If Not ctrl Is Nothing Then
-                                ctrl.Text = Value
-                            End If
-                        Case VarsSectionName
-                            If String.IsNullOrEmpty(OnlyForm) Then Vars.Add(CtrlPropertyLocation(0).ToLower, Value)
-                        Case WeatherSectionName
-                            If String.IsNullOrEmpty(OnlyForm) Then WeatherVars.Add(CtrlPropertyLocation(0).ToLower, Value)
-                    End Select
-                End If
-            End While
-            inStream.Close()
+                        Select Case Section
+                            Case MenuSectionName
+                                mnu = GetMnu(CtrlPropertyLocation)
+                                If Not mnu Is Nothing Then
+                                    mnu.Text = Value
+                                End If
+                            Case CtrlSectionName
+                                ctrl = GetCtrl(CtrlPropertyLocation)
+                                If Not ctrl Is Nothing Then
+                                    ctrl.Text = Value
+                                End If
+                            Case VarsSectionName
+                                If String.IsNullOrEmpty(OnlyForm) Then Vars.Add(CtrlPropertyLocation(0).ToLower, Value)
+                            Case WeatherSectionName
+                                If String.IsNullOrEmpty(OnlyForm) Then WeatherVars.Add(CtrlPropertyLocation(0).ToLower, Value)
+                        End Select
+                    End If
+                End While
+            End Using
         End If
     End Sub
 

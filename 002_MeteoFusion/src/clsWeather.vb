@@ -338,16 +338,16 @@ Public Class clsWeather
         If Not isWeatherAvailable() Then Exit Sub
         Try
             RaiseEvent OnProgress(Me, 0)
-            Dim MyWebClient As New System.Net.WebClient()
-            RaiseEvent OnProgress(Me, 1)
-            ' LocationID is appended directly after WeatherURLInfo, so the setting must end where
-            ' the location belongs in the path. The text is decoded with the system ANSI code
-            ' page, not the encoding named in the XML.
-            Dim ResponseReader As New System.IO.StreamReader(MyWebClient.OpenRead(My.Settings.WeatherURLInfo & m_LocationID & "?cc=*&unit=" & My.Settings.WeatherUnits & "&dayf=10"), System.Text.Encoding.Default)
-            Dim ReponseString As String = ResponseReader.ReadToEnd()
-            ResponseReader.Close()
             Dim XmlDoc As New System.Xml.XmlDocument
-            XmlDoc.LoadXml(ReponseString)
+            Using MyWebClient As New System.Net.WebClient()
+                RaiseEvent OnProgress(Me, 1)
+                ' LocationID is appended directly after WeatherURLInfo, so the setting must end where
+                ' the location belongs in the path. The text is decoded with the encoding named in
+                ' the XML (UTF-8 when it names none).
+                Using ResponseStream As System.IO.Stream = MyWebClient.OpenRead(My.Settings.WeatherURLInfo & m_LocationID & "?cc=*&unit=" & My.Settings.WeatherUnits & "&dayf=10")
+                    XmlDoc.Load(ResponseStream)
+                End Using
+            End Using
             RaiseEvent OnProgress(Me, 2)
 
             ' general informations
@@ -410,8 +410,6 @@ Public Class clsWeather
                 If Not XmlData.Name = "day" Then Continue For
                 m_Forecasts.Add(New DayForecasts(XmlData))
             Next
-
-            MyWebClient.Dispose()
 
         Catch ex As Exception
             RaiseEvent OnError(Me, ex)

@@ -28,36 +28,34 @@ Public Class frmCitySearch
 
         If _Ping(TruncURL(URL)) = True Then
 
-            Dim wc As New WebClient
-            Dim URLStream As String
-            Dim stream As StreamReader
+            Using wc As New WebClient
+                Dim URLStream As String
 
-            URLStream = URL & txtCity.Text
+                ' The text to search for, read from txtCity on the UI thread by btnSearch_Click.
+                URLStream = URL & CStr(e.Argument)
 
-            stream = New StreamReader(wc.OpenRead(URLStream), System.Text.Encoding.Default)
+                Dim doc As New XmlDocument
+                Using stream As Stream = wc.OpenRead(URLStream)
+                    doc.Load(stream)
+                End Using
 
-            Dim xml As String = stream.ReadToEnd
-            stream.Close()
+                For Each elem As XmlNode In doc.SelectNodes("//loc")
 
-            Dim doc As New XmlDocument
-            doc.LoadXml(xml)
+                    addElement = elem.InnerText & " = " & elem.Attributes.ItemOf("id").InnerText
 
-            For Each elem As XmlNode In doc.SelectNodes("//loc")
+                    ' Invoke blocks until the UI thread has added the item, so the shared addElement
+                    ' field is not overwritten by the next node before it is read.
+                    lstResults.Invoke(New MethodInvoker(AddressOf listAddItem))
 
-                addElement = elem.InnerText & " = " & elem.Attributes.ItemOf("id").InnerText
-
-                ' Invoke blocks until the UI thread has added the item, so the shared addElement
-                ' field is not overwritten by the next node before it is read.
-                lstResults.Invoke(New MethodInvoker(AddressOf listAddItem))
-
-            Next
-            wc.Dispose()
+                Next
+            End Using
         End If
 
     End Sub
 
     Private Sub bgwCitySearch_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwCitySearch.RunWorkerCompleted
         btnSearch.Enabled = True
+        lblWarning.Text = If(e.Error Is Nothing, String.Empty, e.Error.Message)
     End Sub
 
 #End Region
@@ -73,7 +71,7 @@ Public Class frmCitySearch
         ' worker is still busy.
         btnSearch.Enabled = False
 
-        bgwCitySearch.RunWorkerAsync()
+        bgwCitySearch.RunWorkerAsync(txtCity.Text)
 
     End Sub
 

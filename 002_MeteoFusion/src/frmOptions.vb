@@ -23,7 +23,9 @@ Public Class frmOptions
 
         Dim rect As RectangleF = New RectangleF(-8, 0, 32, 16)
         If Me.chkIconBackground.Checked = True Then
-            grpx.FillRectangle(New SolidBrush(Me.btnBackgroundColor.BackColor), rect)
+            Using BackgroundBrush As New SolidBrush(Me.btnBackgroundColor.BackColor)
+                grpx.FillRectangle(BackgroundBrush, rect)
+            End Using
         End If
 
         Dim sf As StringFormat = New StringFormat
@@ -31,9 +33,10 @@ Public Class frmOptions
         sf.LineAlignment = StringAlignment.Center
 
         Dim f As New Font("Tahoma", CSng(Me.nudFontSize.Value), If(Me.chkFontBold.Checked, FontStyle.Bold, FontStyle.Regular))
-        grpx.DrawString("21", f, New SolidBrush(Me.btnTextColor.BackColor), rect, sf)
+        Dim TextBrush As New SolidBrush(Me.btnTextColor.BackColor)
+        grpx.DrawString("21", f, TextBrush, rect, sf)
 
-        sf.Dispose() : grpx.Dispose()
+        sf.Dispose() : grpx.Dispose() : f.Dispose() : TextBrush.Dispose()
 
         Return bmp16px
 
@@ -131,6 +134,7 @@ Public Class frmOptions
 
                         fs = New System.IO.FileStream(SkinPath, System.IO.FileMode.Open)
                         Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                        bf.Binder = New clsDraw.SkinBinder
 
                         Dim skinVer As String = bf.Deserialize(fs).ToString
                         If CInt(skinVer.Substring(0, 1)) < 1 Then fs.Close() : Continue For '  SI VERSION DU THEME TROP VIEILLE
@@ -220,6 +224,7 @@ Public Class frmOptions
                 chkStart.Checked = True
             End If
         End If
+        RegKey.Close()
 
         Me.chkTray.Checked = My.Settings.AppLaunchInTray
 
@@ -352,8 +357,8 @@ Public Class frmOptions
             RegKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             If Not RegKey.GetValue(Application.ProductName) Is Nothing Then
                 RegKey.DeleteValue(Application.ProductName, True)
-                RegKey.Close()
             End If
+            RegKey.Close()
         End If
 
         My.Settings.AppLaunchInTray = Me.chkTray.Checked
@@ -648,6 +653,7 @@ Public Class frmOptions
 
                 fs = New System.IO.FileStream(Me.lstSkinFiles.Item(Me.lstSkins.SelectedIndex), IO.FileMode.Open)
                 Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                bf.Binder = New clsDraw.SkinBinder
 
                 Dim themeVersion As String = bf.Deserialize(fs).ToString
 
@@ -697,6 +703,12 @@ Public Class frmOptions
 
             Catch ex As Exception
                 If fs IsNot Nothing Then fs.Close()
+                Me.picSkinPreview.Image = Nothing
+                Me.lblSkinName.Text = String.Empty
+                Me.lblSkinDate.Text = String.Empty
+                Me.lblSkinAuthor.Text = String.Empty
+                Me.lnkSkinWebsite.Text = String.Empty
+                Me.picSkinEmail.Visible = False
             End Try
 
         End If
@@ -716,12 +728,14 @@ Public Class frmOptions
 #Region " Picturebox "
 
     Private Sub picPreview_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picPreview.Paint
-        If Me.rdiTwoIco.Checked Then
-            e.Graphics.DrawIcon(frmMain.Icon, New Rectangle(21, 7, 16, 16))
-            e.Graphics.DrawImage(CreateIco, New Point(41, 7))
-        Else
-            e.Graphics.DrawImage(CreateIco, New Point(23, 7))
-        End If
+        Using Ico As Bitmap = CreateIco()
+            If Me.rdiTwoIco.Checked Then
+                e.Graphics.DrawIcon(frmMain.Icon, New Rectangle(21, 7, 16, 16))
+                e.Graphics.DrawImage(Ico, New Point(41, 7))
+            Else
+                e.Graphics.DrawImage(Ico, New Point(23, 7))
+            End If
+        End Using
     End Sub
 
     Private Sub picSkinEmail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picSkinEmail.Click

@@ -46,7 +46,7 @@ Public Class frmUpdate
                             If pNewVersion > pV.PlugVersion Then
                                 Dim item As New ListViewItem({pV.PlugName, pV.PlugVersion.ToString, pNewVersion.ToString, pSetupFile})
                                 item.ImageIndex = i
-                                lstPlugins.Items.Add(item)
+                                lstPlugins.Invoke(New MethodInvoker(Sub() lstPlugins.Items.Add(item)))
                                 pluginsToUpdate.Add(pSetupFile)
                             End If
                         End If
@@ -121,6 +121,7 @@ Public Class frmUpdate
                     ' Annulation du téléchargement
                     If (bgw2.CancellationPending) Then
                         e.Cancel = True
+                        stream.Close()
                         Exit Sub
                     End If
                     GetBytes = stream.Read(buffer, fileToDownloadSize, bufferSize)
@@ -134,7 +135,7 @@ Public Class frmUpdate
                 End While
 
                 stream.Close()
-                writeStream = New FileStream(saveDlg.FileName, FileMode.OpenOrCreate, FileAccess.Write)
+                writeStream = New FileStream(saveDlg.FileName, FileMode.Create, FileAccess.Write)
                 writeStream.Write(buffer, 0, fileToDownloadSize)
                 writeStream.Close()
 
@@ -144,6 +145,8 @@ Public Class frmUpdate
                 MessageBox.Show(ex.Message.ToString & Environment.NewLine & Language("trylater"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 e.Cancel = True
             End Try
+        Else
+            e.Cancel = True
         End If
     End Sub
 
@@ -188,7 +191,7 @@ Public Class frmUpdate
             btnUpdateMF.Enabled = False
             lblDownload.Text = Language("standby")
             saveDlg.FileName = My.Application.Info.Title & " " & appNewVersion.ToString & " setup.exe"
-            saveDlg.ShowDialog()
+            If saveDlg.ShowDialog() <> DialogResult.OK Then btnUpdateMF.Enabled = True
         End If
     End Sub
 

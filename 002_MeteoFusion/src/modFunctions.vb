@@ -15,14 +15,13 @@ Public Module modFunctions
     Public _clsDraw As New clsDraw
 
     ''' <summary>
-    ''' Returns True only when a network is available and Ping does not throw. An exception is shown
-    ''' in a message box. With no network the function ends without a Return, so it yields False.
+    ''' Returns True only when a network is available and the host answers the ping. An exception is
+    ''' shown in a message box. With no network the function ends without a Return, so it yields False.
     ''' </summary>
     Public Function _Ping(ByVal URL As String) As Boolean
         Try
             If My.Computer.Network.IsAvailable Then
-                My.Computer.Network.Ping(URL)
-                Return True
+                Return My.Computer.Network.Ping(URL)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -30,6 +29,7 @@ Public Module modFunctions
     End Function
     Public Function TruncURL(ByVal URL As String) As String
         Dim TempBuffer As String = URL.Remove(0, URL.IndexOf("//") + 2)
+        If TempBuffer.IndexOf("/"c) < 0 Then Return TempBuffer
         Return TempBuffer.Remove(TempBuffer.IndexOf("/"c))
     End Function
 
