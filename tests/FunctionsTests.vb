@@ -16,12 +16,21 @@ Public Class FunctionsTests
 
     <Fact>
     Public Sub PingSaysWhetherTheHostAnswers()
-        Assert.True(modFunctions._Ping("localhost"))
-        ' An address no host of this network answers; on a network with no route to it, Ping throws
-        ' and _Ping shows a message box, so the call runs apart and is given ten seconds.
-        Dim Silent = Threading.Tasks.Task.Run(Function() modFunctions._Ping("10.255.255.1"))
-        Assert.True(Silent.Wait(10000))
-        Assert.False(Silent.Result)
+        UI.Run(Sub()
+                   Assert.True(modFunctions._Ping("localhost"))
+                   ' An address no host of this network answers. Where no route leads to it, Ping throws
+                   ' instead and _Ping shows the error in a message box, which the timer closes.
+                   Dim Closer As New Timer With {.Interval = 100}
+                   AddHandler Closer.Tick, Sub()
+                                               For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList
+                                                   Box.BeginInvoke(New MethodInvoker(AddressOf Box.Close))
+                                               Next
+                                           End Sub
+                   Closer.Start()
+                   Dim Answered As Boolean = modFunctions._Ping("10.255.255.1")
+                   Closer.Dispose()
+                   Assert.False(Answered)
+               End Sub)
     End Sub
 
 End Class
