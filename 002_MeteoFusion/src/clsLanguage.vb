@@ -68,7 +68,7 @@ Public Class clsLanguage
 
                     If Line.StartsWith("[") AndAlso Line.EndsWith("]") Then
                         Section = Line.Trim("["c, "]"c).ToLower
-                    ElseIf Not String.IsNullOrEmpty(Line) AndAlso Line.IndexOf("="c) > -1 Then
+                    ElseIf Line.IndexOf("="c) > -1 Then
                         CtrlPropertyLocation = Line.Substring(0, Line.IndexOf("="c)).ToLower.Trim.Split("."c)
                         Value = Line.Substring(Line.IndexOf("="c) + 1)
                         Value = Value.Replace("\n", Environment.NewLine)
