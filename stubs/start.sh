@@ -6,10 +6,10 @@
 # UPDATES names the folder the stand-in serves as the update server (default: stubs/updates).
 set -e
 cd "$(dirname "$0")/.."
-dotnet build 002_MeteoFusion/src/MeteoFusion.vbproj -nologo -v q
+dotnet build MeteoFusion/src/MeteoFusion.vbproj -nologo -v q
 dotnet build stubs/StandIn/StandIn.vbproj -nologo -v q -o stubs/StandIn/bin/run
 mkdir -p ~/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run
-OUT="$PWD/002_MeteoFusion/src/bin/Debug/net48"
+OUT="$PWD/MeteoFusion/src/bin/Debug/net48"
 SETTINGS="${XDG_DATA_HOME:-$HOME/.local/share}/MeteoFusion/MeteoFusion.exe_Url_$(printf 'file://%s' "$OUT/MeteoFusion.exe" | sha1sum | cut -c1-40)"
 [ -f "$SETTINGS/user.config" ] || { mkdir -p "$SETTINGS"; cp stubs/StandIn/user.config "$SETTINGS/"; }
 if ! (exec 3<>/dev/tcp/127.0.0.1/80) 2>/dev/null; then
