@@ -50,7 +50,7 @@ Public Class clsPluginServices
     ''' case.
     ''' </summary>
     Private Shared Sub ExamineAssembly(ByVal objDLL As Reflection.Assembly, ByVal strInterface As String, ByVal Plugins As ArrayList)
-        Dim TimerType As Type
+        Dim InterfaceType As Type
         Dim ObjectType As Type
         Dim objFoundPlugin As AvailablePlugin
         Dim Types() As Type
@@ -64,8 +64,8 @@ Public Class clsPluginServices
                 ' offered.
                 If (Not ((ObjectType.Attributes And Reflection.TypeAttributes.Abstract) = Reflection.TypeAttributes.Abstract)) Then
                     ' See if this type implements our interface 
-                    TimerType = ObjectType.GetInterface(strInterface, True)
-                    If Not TimerType Is Nothing Then
+                    InterfaceType = ObjectType.GetInterface(strInterface, True)
+                    If Not InterfaceType Is Nothing Then
                         ' Add to the list of plugins on offer 
                         objFoundPlugin = New AvailablePlugin
                         objFoundPlugin.AssemblyPath = objDLL.Location

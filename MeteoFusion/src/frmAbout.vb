@@ -58,17 +58,17 @@ Public Class frmAbout
         Dim g As Graphics = Me.CreateGraphics
         ' A backslash in the credits resource becomes a line break and an asterisk separates
         ' entries. Entries in square brackets are section titles.
-        Dim x() As String = My.Resources.thanksto.Replace("\", Environment.NewLine).Split("*"c)
-        Dim x2 As NamesList
+        Dim entries() As String = My.Resources.thanksto.Replace("\", Environment.NewLine).Split("*"c)
+        Dim nameEntry As NamesList
 
-        For c = 0 To x.Length - 1
-            x(c) = x(c).Trim
-            If x(c).StartsWith("[") And x(c).EndsWith("]") Then
-                _sectionsList.Add(Language.Item(x(c).Trim("[]".ToCharArray).ToLower))
+        For c = 0 To entries.Length - 1
+            entries(c) = entries(c).Trim
+            If entries(c).StartsWith("[") And entries(c).EndsWith("]") Then
+                _sectionsList.Add(Language.Item(entries(c).Trim("[]".ToCharArray).ToLower))
             Else
-                x2.Text = x(c)
-                x2.Height = CInt(g.MeasureString(x(c), Me.Font).Height)
-                _namesList.Add(x2)
+                nameEntry.Text = entries(c)
+                nameEntry.Height = CInt(g.MeasureString(entries(c), Me.Font).Height)
+                _namesList.Add(nameEntry)
             End If
         Next
 
