@@ -348,7 +348,7 @@ Partial Public Class clsDraw
 
     Public Function ResizeImage(ByVal bmp As Image, ByVal rectWidth As Integer, ByVal rectHeight As Integer) As Image
         Dim ratioType As Integer
-        Dim rectRatio As Double = CDbl(rectWidth) / CDbl(rectHeight)
+        Dim rectRatio As Double = rectWidth / rectHeight
         If rectRatio = 1 Then
             ratioType = 0
         ElseIf rectRatio > 1 Then
@@ -356,7 +356,7 @@ Partial Public Class clsDraw
         ElseIf rectRatio < 1 Then
             ratioType = 2
         End If
-        Dim bmpRatio As Double = CDbl(bmp.Width) / CDbl(bmp.Height)
+        Dim bmpRatio As Double = bmp.Width / bmp.Height
         If bmpRatio = 1 Then
             ratioType += 0
         ElseIf bmpRatio > 1 Then
@@ -373,20 +373,20 @@ Partial Public Class clsDraw
             Case 2
                 Return New Bitmap(bmp, rectWidth, rectWidth)
             Case 5
-                If (bmp.Height / (CDbl(bmp.Width) / CDbl(rectWidth))) < rectHeight Then
-                    Return New Bitmap(bmp, rectWidth, CInt(bmp.Height / (CDbl(bmp.Width) / CDbl(rectWidth))))
+                If (bmp.Height / (bmp.Width / rectWidth)) < rectHeight Then
+                    Return New Bitmap(bmp, rectWidth, CInt(bmp.Height / (bmp.Width / rectWidth)))
                 Else
-                    Return New Bitmap(bmp, CInt(bmp.Width / (CDbl(bmp.Height) / CDbl(rectHeight))), rectHeight)
+                    Return New Bitmap(bmp, CInt(bmp.Width / (bmp.Height / rectHeight)), rectHeight)
                 End If
             Case 4, 6
-                Return New Bitmap(bmp, rectWidth, CInt(bmp.Height / (CDbl(bmp.Width) / CDbl(rectWidth))))
+                Return New Bitmap(bmp, rectWidth, CInt(bmp.Height / (bmp.Width / rectWidth)))
             Case 8, 9
-                Return New Bitmap(bmp, CInt(bmp.Width / (CDbl(bmp.Height) / CDbl(rectHeight))), rectHeight)
+                Return New Bitmap(bmp, CInt(bmp.Width / (bmp.Height / rectHeight)), rectHeight)
             Case 10
-                If (bmp.Width / (CDbl(bmp.Height) / CDbl(rectHeight))) < rectWidth Then
-                    Return New Bitmap(bmp, CInt(bmp.Width / (CDbl(bmp.Height) / CDbl(rectHeight))), rectHeight)
+                If (bmp.Width / (bmp.Height / rectHeight)) < rectWidth Then
+                    Return New Bitmap(bmp, CInt(bmp.Width / (bmp.Height / rectHeight)), rectHeight)
                 Else
-                    Return New Bitmap(bmp, rectWidth, CInt(bmp.Height / (CDbl(bmp.Width) / CDbl(rectWidth))))
+                    Return New Bitmap(bmp, rectWidth, CInt(bmp.Height / (bmp.Width / rectWidth)))
                 End If
             Case Else
                 Return Nothing

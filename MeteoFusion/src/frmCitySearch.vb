@@ -29,13 +29,9 @@ Public Class frmCitySearch
         If _Ping(TruncURL(URL)) = True Then
 
             Using wc As New WebClient
-                Dim URLStream As String
-
-                ' The text to search for, read from txtCity on the UI thread by btnSearch_Click.
-                URLStream = URL & CStr(e.Argument)
-
                 Dim doc As New XmlDocument
-                Using stream As Stream = wc.OpenRead(URLStream)
+                ' The text to search for, read from txtCity on the UI thread by btnSearch_Click.
+                Using stream As Stream = wc.OpenRead(URL & CStr(e.Argument))
                     doc.Load(stream)
                 End Using
 
@@ -85,10 +81,10 @@ Public Class frmCitySearch
             ' Relies on the "name = id" format built in DoWork: "Rome = 123" splits into "Rome "
             ' and " 123", trimmed to name "Rome" and code "123".
             frmOptions.txtCityCode.Text = _
-                lstResults.SelectedItem.ToString.Split("="c).GetValue(1).ToString.Trim
+                lstResults.SelectedItem.ToString.Split("="c)(1).Trim
 
             frmOptions.txtCityName.Text = _
-                lstResults.SelectedItem.ToString.Split("="c).GetValue(0).ToString.Trim
+                lstResults.SelectedItem.ToString.Split("="c)(0).Trim
 
         End If
     End Sub

@@ -655,15 +655,15 @@ Public Class frmOptions
                 Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
                 bf.Binder = New clsDraw.SkinBinder
 
-                Dim themeVersion As String = bf.Deserialize(fs).ToString
+                bf.Deserialize(fs).ToString()
 
                 Me.lblSkinName.Text = Language.Item("name") & " : " & bf.Deserialize(fs).ToString
                 Me.lblSkinDate.Text = Language.Item("date") & " : " & bf.Deserialize(fs).ToString
 
                 Dim skinauthor As String = bf.Deserialize(fs).ToString
-                Me.lblSkinAuthor.Text = Language.Item("author") & " : " & CType(skinauthor, String).Split(","c).GetValue(0).ToString
+                Me.lblSkinAuthor.Text = Language.Item("author") & " : " & skinauthor.Split(","c)(0)
                 If skinauthor.Split(","c).Length > 1 Then
-                    Me.picSkinEmail.Tag = CType(skinauthor, String).Split(","c).GetValue(1).ToString
+                    Me.picSkinEmail.Tag = skinauthor.Split(","c)(1)
                     Me.tipSkinWebsite.SetToolTip(Me.picSkinEmail, Me.picSkinEmail.Tag.ToString)
                     Me.picSkinEmail.Location = New Point(Me.lblSkinAuthor.Left + Me.lblSkinAuthor.Width, Me.lblSkinAuthor.Top)
                     Me.picSkinEmail.Visible = True

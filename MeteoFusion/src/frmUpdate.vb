@@ -57,7 +57,7 @@ Public Class frmUpdate
                 updateWebClient.Dispose()
 
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString & Environment.NewLine & Language("trylater"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(ex.Message & Environment.NewLine & Language("trylater"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 e.Cancel = True
             End Try
         End If
@@ -142,7 +142,7 @@ Public Class frmUpdate
                 request.GetResponse.Close()
 
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString & Environment.NewLine & Language("trylater"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(ex.Message & Environment.NewLine & Language("trylater"), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 e.Cancel = True
             End Try
         Else

@@ -24,7 +24,7 @@ Public Module modFunctions
                 Return My.Computer.Network.Ping(URL)
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Function
     Public Function TruncURL(ByVal URL As String) As String
