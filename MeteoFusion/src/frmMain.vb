@@ -169,7 +169,9 @@ Public Class frmMain
 
         Dim rect As RectangleF = New RectangleF(-8, 0, 32, 16)
         If My.Settings.systrayBackgroundActive Then
-            grpx.FillRectangle(New SolidBrush(My.Settings.systrayBackgroundColor), rect)
+            Using BackgroundBrush As New SolidBrush(My.Settings.systrayBackgroundColor)
+                grpx.FillRectangle(BackgroundBrush, rect)
+            End Using
         End If
 
         Dim sf As StringFormat = New StringFormat
@@ -177,9 +179,10 @@ Public Class frmMain
         sf.LineAlignment = StringAlignment.Center
 
         Dim f As New Font("Tahoma", My.Settings.systrayFontSize, If(My.Settings.systrayBold, FontStyle.Bold, FontStyle.Regular))
-        grpx.DrawString(Weather.Temperature, f, New SolidBrush(My.Settings.systrayTextColor), rect, sf)
+        Dim TextBrush As New SolidBrush(My.Settings.systrayTextColor)
+        grpx.DrawString(Weather.Temperature, f, TextBrush, rect, sf)
 
-        sf.Dispose() : grpx.Dispose()
+        sf.Dispose() : grpx.Dispose() : f.Dispose() : TextBrush.Dispose()
 
         niTemperature.Icon = Icon.FromHandle(bmp16px.GetHicon)
         Dim Tip As String = My.Application.Info.Title & " - " & Weather.Temperature & "°" & Weather.ut

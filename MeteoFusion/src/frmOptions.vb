@@ -381,7 +381,7 @@ Public Class frmOptions
 
                     If frmMain.Weather(d) IsNot Nothing Then
                         ' On rends l'image + petite & on met a jour
-                        CType(frmMain.tabForecast.Controls("day" & (d + 1)), usrDayControl).picDay.Image = _clsDraw.ResizeImage(Image.FromFile(My.Settings.IconsetPath & frmMain.Weather(d).ImageID & ".png"), 32, 32)
+                        CType(frmMain.tabForecast.Controls("day" & (d + 1)), usrDayControl).picDay.Image = _clsDraw.IconsetImage(frmMain.Weather(d).ImageID, 32, 32)
                     End If
 
                 Next

@@ -53,7 +53,6 @@ Public Class frmUpdate
                     Next
                 End If
 
-                versiontxtReader.Close()
                 updateWebClient.Dispose()
 
             Catch ex As Exception
