@@ -19,16 +19,9 @@ Public Class FunctionsTests
         UI.Run(Sub()
                    Assert.True(modFunctions._Ping("localhost"))
                    ' An address no host of this network answers. Where no route leads to it, Ping throws
-                   ' instead and _Ping shows the error in a message box, which the timer closes.
-                   Dim Closer As New Timer With {.Interval = 100}
-                   AddHandler Closer.Tick, Sub()
-                                               For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList
-                                                   Box.BeginInvoke(New MethodInvoker(AddressOf Box.Close))
-                                               Next
-                                           End Sub
-                   Closer.Start()
-                   Dim Answered As Boolean = modFunctions._Ping("10.255.255.1")
-                   Closer.Dispose()
+                   ' instead and _Ping shows the error in a message box, which is closed.
+                   Dim Answered As Boolean = True
+                   UI.ClosingMessageBoxes(Sub() Answered = modFunctions._Ping("10.255.255.1"))
                    Assert.False(Answered)
                End Sub)
     End Sub

@@ -119,6 +119,24 @@ Friend Module UI
     End Sub
 
     ''' <summary>
+    ''' Runs Body and closes each message box it shows; returns the boxes' texts.
+    ''' </summary>
+    Public Function ClosingMessageBoxes(ByVal Body As Action) As List(Of String)
+        Dim Messages As New List(Of String)
+        Dim Closer As New Timer With {.Interval = 100}
+        AddHandler Closer.Tick, Sub()
+                                    For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList
+                                        Messages.Add(String.Join(" ", Box.Controls.Cast(Of Control).Select(Function(c) c.Text)) & Box.Text)
+                                        Box.BeginInvoke(New MethodInvoker(AddressOf Box.Close))
+                                    Next
+                                End Sub
+        Closer.Start()
+        Body()
+        Closer.Dispose()
+        Return Messages
+    End Function
+
+    ''' <summary>
     ''' The main window, started as the program starts it.
     ''' </summary>
     Public Function MainWindow() As Meteo_Fusion.frmMain

@@ -55,19 +55,11 @@ Public Class UpdateTests
                    Dim Update As frmUpdate = Check("1.0.0.0", "1.0.0.0")
                    Update.Close()
                    File.Delete(Path.Combine(Downloads, Meteo_Fusion.My.MyProject.Application.Info.Title.ToLower().Replace(" ", "-"), "version"))
-                   Dim Messages As New List(Of String)
-                   Dim Closer As New Timer With {.Interval = 100}
-                   AddHandler Closer.Tick, Sub()
-                                               For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList
-                                                   Messages.Add(String.Join(" ", Box.Controls.Cast(Of Control).Select(Function(c) c.Text)) & Box.Text)
-                                                   Box.BeginInvoke(New MethodInvoker(AddressOf Box.Close))
-                                               Next
-                                           End Sub
-                   Closer.Start()
-                   Update = New frmUpdate
-                   Update.Show()
-                   UI.WaitFor(Function() Update.IsDisposed)
-                   Closer.Stop()
+                   Dim Messages As List(Of String) = UI.ClosingMessageBoxes(Sub()
+                                                                                 Update = New frmUpdate
+                                                                                 Update.Show()
+                                                                                 UI.WaitFor(Function() Update.IsDisposed)
+                                                                             End Sub)
                    Assert.True(Update.IsDisposed)
                    Assert.NotEmpty(Messages)
                End Sub)
